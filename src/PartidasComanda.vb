@@ -431,7 +431,7 @@ Public Class PartidasComanda
                 If Columnas(I) = "precio" Then
                     Try
                         ' Only a whole-number price is shown. Otherwise TextBox1 keeps "0".
-                        PrecioUnitario = Integer.Parse(Valores(I))
+                        Call Integer.Parse(Valores(I))
                         TextBox1.Text = Valores(I)
                     Catch ex As Exception
                         MsgBox("Precio Uitario Invalido guardado en archivo para  platillo " + ComboBox2.SelectedItem)
