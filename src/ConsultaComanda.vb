@@ -186,8 +186,11 @@ Public Class ConsultaComanda
             hora = arrPDatos(7)
             observaciones = arrPDatos(8)
         Else
-            ' Without a header, folio, date and time keep their earlier values, which on first
-            ' load are blank and today's date and time.
+            ' Without a header, folio, date and time are blank and today's date and time, as on
+            ' first load, and not those of a table viewed before.
+            folio = ""
+            fecha = Date.Today.ToShortDateString
+            hora = Format(Now, "Long Time")
             MsgBox("No existe la cabecera de la comanda para la mesa " & mesa)
         End If
 
@@ -216,6 +219,8 @@ Public Class ConsultaComanda
         ' Tax is the subtotal multiplied directly by the PorcientoIva value, and the total is
         ' their sum.
         iva = subTotal * PorcientoIva()
+        ' The summary rows take index 0, which is never loaded, so their index column is blank.
+        count = 0
         pSW.WriteLine("  " & String.Format("{0:###}", arrNumeroPartida(count)).PadLeft(3) & "                           " & "_________")
         pSW.WriteLine("  " & String.Format("{0:###}", arrNumeroPartida(count)).PadLeft(3) & "  SubTotal                 " & "" & String.Format("{0:##,##0.00}", subTotal).PadLeft(9))
         pSW.WriteLine("  " & String.Format("{0:###}", arrNumeroPartida(count)).PadLeft(3) & "  IVA                      " & "" & String.Format("{0:##,##0.00}", iva).PadLeft(9))
@@ -248,7 +253,7 @@ Public Class ConsultaComanda
     End Sub
 
     Private Sub button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles button4.Click
-        Dim Archivo As FileStream
+        Dim Archivo As FileStream = Nothing
         Dim Lector As StreamReader
 
         ' The filter only lists order header files in the program folder.
@@ -274,6 +279,7 @@ Public Class ConsultaComanda
             Archivo.Close()
         Catch
             ' An empty file also ends here, because ReadLine returns Nothing and Trim then fails.
+            If Archivo IsNot Nothing Then Archivo.Close()
             MsgBox("No existe el registro")
             Exit Sub
         End Try

@@ -281,7 +281,7 @@ Public Class PartidasComanda
 
     Private Sub button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles button4.Click
         Dim archivo As String
-        Dim sr As FileStream
+        Dim sr As FileStream = Nothing
         Dim mesaArchivo, partidaArchivo As String
 
         limpiarElPanel()
@@ -307,6 +307,7 @@ Public Class PartidasComanda
 
             sr.Close()
         Catch
+            If sr IsNot Nothing Then sr.Close()
             MsgBox("No existe el registro")
             Return
         End Try
@@ -371,7 +372,7 @@ Public Class PartidasComanda
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         Dim archivo As String
-        Dim sr As FileStream
+        Dim sr As FileStream = Nothing
         Dim mesaArchivo, partidaArchivo As String
 
         ' Without a table the filter would match no table's pattern.
@@ -402,6 +403,7 @@ Public Class PartidasComanda
 
             sr.Close()
         Catch
+            If sr IsNot Nothing Then sr.Close()
             MsgBox("No existe el registro")
             Return
         End Try
@@ -461,9 +463,10 @@ Public Class PartidasComanda
             Return
         End If
         limpiarElPanel()
-        ' Only this table's keys are loaded, and the next line number is taken as their count plus
-        ' one.
+        ' Only this table's keys are loaded, in order, and the next line number follows the highest
+        ' one, so a deleted line does not make it name an existing line.
         cargarArregloLlaves(llavesCargadas, nLlaves, llavesMesa, prefijo & mesa.PadLeft(4, "0") & "_")
+        If nLlaves > 0 Then nLlaves = Integer.Parse(llavesMesa(nLlaves).Substring(prefijo.Length + 5, 4))
         nLlaves += 1
         ComboBox1.SelectedItem = nLlaves.ToString
         ComboBox4.SelectedItem = mesa

@@ -78,7 +78,7 @@ Public Class presupuesto
         End Try
 
         Dim fullpath As String
-        Dim StreamReader As IO.StreamReader
+        Dim StreamReader As IO.StreamReader = Nothing
         Dim linea1 As String
         Dim ingrediente As String
         costo = 0
@@ -103,6 +103,7 @@ Public Class presupuesto
                 costo = costo + Cantidad * cantidadUsada * LeeCostoUnitarioIngrediente(ingrediente, ruta, tablaAuxiliarIngredientes)
                 StreamReader.Close()
             Catch ex As Exception
+                If StreamReader IsNot Nothing Then StreamReader.Close()
                 MsgBox("Archivo de entrada no encontrado " & fullpath)
                 CalculaPrecioPartida = 0
                 Exit Function
@@ -380,7 +381,7 @@ Public Class presupuesto
         End Try
 
         Dim fullpath As String
-        Dim StreamReader As IO.StreamReader
+        Dim StreamReader As IO.StreamReader = Nothing
         Dim linea1 As String
         Dim ingrediente As String
         costo = 0
@@ -411,6 +412,7 @@ Public Class presupuesto
                                         + "       " + String.Format("{0:##,##0.00}", Cantidad * cantidadUsada).PadLeft(9))
                 StreamReader.Close()
             Catch ex As Exception
+                If StreamReader IsNot Nothing Then StreamReader.Close()
                 MsgBox("Archivo de entrada no encontrado " & fullpath)
                 Exit Sub
             End Try
@@ -426,86 +428,86 @@ Public Class presupuesto
             cantidad(1) = 0
         Else
             platillo(1) = ComboBox1.SelectedItem
-            ' A selected dish with an empty or non-numeric quantity throws here, before either
-            ' report is written.
-            cantidad(1) = Integer.Parse(TextBox1.Text)
+            ' A selected dish with an empty or non-numeric quantity counts 0 dishes, as its row
+            ' is priced at 0.
+            Integer.TryParse(TextBox1.Text, cantidad(1))
         End If
         If ComboBox2.SelectedItem Is Nothing Then
             platillo(2) = ""
             cantidad(2) = 0
         Else
             platillo(2) = ComboBox2.SelectedItem
-            cantidad(2) = Integer.Parse(TextBox2.Text)
+            Integer.TryParse(TextBox2.Text, cantidad(2))
         End If
         If ComboBox3.SelectedItem Is Nothing Then
             platillo(3) = ""
             cantidad(3) = 0
         Else
             platillo(3) = ComboBox3.SelectedItem
-            cantidad(3) = Integer.Parse(TextBox3.Text)
+            Integer.TryParse(TextBox3.Text, cantidad(3))
         End If
         If ComboBox4.SelectedItem Is Nothing Then
             platillo(4) = ""
             cantidad(4) = 0
         Else
             platillo(4) = ComboBox4.SelectedItem
-            cantidad(4) = Integer.Parse(TextBox4.Text)
+            Integer.TryParse(TextBox4.Text, cantidad(4))
         End If
         If ComboBox5.SelectedItem Is Nothing Then
             platillo(5) = ""
             cantidad(5) = 0
         Else
             platillo(5) = ComboBox5.SelectedItem
-            cantidad(5) = Integer.Parse(TextBox5.Text)
+            Integer.TryParse(TextBox5.Text, cantidad(5))
         End If
         If ComboBox6.SelectedItem Is Nothing Then
             platillo(6) = ""
             cantidad(6) = 0
         Else
             platillo(6) = ComboBox6.SelectedItem
-            cantidad(6) = Integer.Parse(TextBox6.Text)
+            Integer.TryParse(TextBox6.Text, cantidad(6))
         End If
         If ComboBox7.SelectedItem Is Nothing Then
             platillo(7) = ""
             cantidad(7) = 0
         Else
             platillo(7) = ComboBox7.SelectedItem
-            cantidad(7) = Integer.Parse(TextBox7.Text)
+            Integer.TryParse(TextBox7.Text, cantidad(7))
         End If
         If ComboBox8.SelectedItem Is Nothing Then
             platillo(8) = ""
             cantidad(8) = 0
         Else
             platillo(8) = ComboBox8.SelectedItem
-            cantidad(8) = Integer.Parse(TextBox8.Text)
+            Integer.TryParse(TextBox8.Text, cantidad(8))
         End If
         If ComboBox9.SelectedItem Is Nothing Then
             platillo(9) = ""
             cantidad(9) = 0
         Else
             platillo(9) = ComboBox9.SelectedItem
-            cantidad(9) = Integer.Parse(TextBox9.Text)
+            Integer.TryParse(TextBox9.Text, cantidad(9))
         End If
         If ComboBox10.SelectedItem Is Nothing Then
             platillo(10) = ""
             cantidad(10) = 0
         Else
             platillo(10) = ComboBox10.SelectedItem
-            cantidad(10) = Integer.Parse(TextBox10.Text)
+            Integer.TryParse(TextBox10.Text, cantidad(10))
         End If
         If ComboBox11.SelectedItem Is Nothing Then
             platillo(11) = ""
             cantidad(11) = 0
         Else
             platillo(11) = ComboBox11.SelectedItem
-            cantidad(11) = Integer.Parse(TextBox11.Text)
+            Integer.TryParse(TextBox11.Text, cantidad(11))
         End If
         If ComboBox12.SelectedItem Is Nothing Then
             platillo(12) = ""
             cantidad(12) = 0
         Else
             platillo(12) = ComboBox12.SelectedItem
-            cantidad(12) = Integer.Parse(TextBox12.Text)
+            Integer.TryParse(TextBox12.Text, cantidad(12))
         End If
         ElaboraYMuestraReportePresupuesto(platillo, cantidad, ruta)
         ElaboraYMuestraReporteRequerimientos(platillo, cantidad, ruta)

@@ -64,6 +64,10 @@ Public Class PartidasComandaPruebas
                            Combo(f, "ComboBox4").SelectedItem = "3"
                            Clic(f, "Button7")
                            Assert.Equal("1", Combo(f, "ComboBox1").SelectedItem)
+                           Guarda(f, "3", "2", "Tacos")
+                           Combo(f, "ComboBox4").SelectedItem = "3"
+                           Clic(f, "Button7")
+                           Assert.Equal("3", Combo(f, "ComboBox1").SelectedItem)
                            Combo(f, "ComboBox4").SelectedItem = ""
                            Clic(f, "Button7")
                        End Sub)

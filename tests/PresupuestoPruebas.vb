@@ -55,6 +55,11 @@ Public Class PresupuestoPruebas
         Dim requerimientos = File.ReadAllLines(Ruta("ReporteRequerimentos.txt"))
         Assert.Equal("    2 Cerdo                 0.150            1.50", requerimientos(9))
         Assert.Equal("    2 Cerdo                 0.250            0.50", requerimientos(17))
+        f.Controls("TextBox2").Text = ""
+        Clic(f, "Button1")
+        presupuesto = File.ReadAllLines(Ruta("ReportePresupuesto.txt"))
+        Assert.Equal("    2 Pozole                         0.00", presupuesto(6))
+        Assert.Equal("       SubTotal                    275.00", presupuesto(18))
     End Sub
 
     <Fact>
