@@ -91,7 +91,7 @@ Public Class ConsultaComanda
         cargarArregloLlaves(llavesCargadas, _
                  nLlaves, _
                  Llaves, _
-                 prefijoComandasPartida & mesa.ToString.PadLeft(4, "0") & "_")
+                 prefijoComandasPartida & mesa.PadLeft(4, "0") & "_")
 
         'Lee las partidas de la cuenta
         For r = 1 To nLlaves

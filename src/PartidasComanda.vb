@@ -63,7 +63,7 @@ Public Class PartidasComanda
     End Sub
     Private Sub CargaRegistro()
         Dim linea As String
-        Llave = mesa.ToString.PadLeft(4, "0") & "_" & numeroPartida.ToString.PadLeft(4, "0")
+        Llave = mesa.PadLeft(4, "0") & "_" & numeroPartida.PadLeft(4, "0")
         Dim NombreArchivo As String
         NombreArchivo = path & Llave & ".txt"
         Try
@@ -116,7 +116,7 @@ Public Class PartidasComanda
         Dim NombreArchivo As String
         ' The key pads both parts to four digits. For example, table "7" and line "12" give
         ' "0007_0012", so the file is StartupPath\ComandasPartida_0007_0012.txt.
-        Llave = mesa.ToString.PadLeft(4, "0") & "_" & numeroPartida.ToString.PadLeft(4, "0")
+        Llave = mesa.PadLeft(4, "0") & "_" & numeroPartida.PadLeft(4, "0")
         NombreArchivo = path & Llave & ".txt"
         Dim yaExiste As Boolean
         yaExiste = My.Computer.FileSystem.FileExists(NombreArchivo)
@@ -301,7 +301,7 @@ Public Class PartidasComanda
             mesaArchivo = sr2.ReadLine.Trim
             partidaArchivo = sr2.ReadLine.Trim
 
-            Llave = mesaArchivo.ToString.PadLeft(4, "0") & "_" & partidaArchivo.ToString.PadLeft(4, "0")
+            Llave = mesaArchivo.PadLeft(4, "0") & "_" & partidaArchivo.PadLeft(4, "0")
             ComboBox4.SelectedItem = mesaArchivo
             ComboBox1.SelectedItem = partidaArchivo
 
@@ -321,7 +321,7 @@ Public Class PartidasComanda
     End Sub
 
     Private Sub button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles button5.Click
-        Dim respuesta As String
+        Dim respuesta As DialogResult
         Dim NombreArchivo As String
         'elimina el registro
         'del panel actual
@@ -329,8 +329,8 @@ Public Class PartidasComanda
         llavesCargadas = False
         Llave = ComboBox4.SelectedItem.ToString.PadLeft(4, "0") & "_" & ComboBox1.SelectedItem.ToString.PadLeft(4, "0")
         ' The default button is No, so pressing Enter does not delete.
-        respuesta = MessageBox.Show("¿Desea eliminar el registro permanentemente?", "Pregunta", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign, False).ToString
-        If respuesta = "Yes" Then
+        respuesta = MessageBox.Show("¿Desea eliminar el registro permanentemente?", "Pregunta", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2, MessageBoxOptions.RightAlign, False)
+        If respuesta = DialogResult.Yes Then
             NombreArchivo = path & Llave & ".txt"
             Try
                 ' With AllDialogs the system shows its own confirmation, and the file goes to the
@@ -397,7 +397,7 @@ Public Class PartidasComanda
             mesaArchivo = sr2.ReadLine.Trim
             partidaArchivo = sr2.ReadLine.Trim
 
-            Llave = mesaArchivo.ToString.PadLeft(4, "0") & "_" & partidaArchivo.ToString.PadLeft(4, "0")
+            Llave = mesaArchivo.PadLeft(4, "0") & "_" & partidaArchivo.PadLeft(4, "0")
             ComboBox4.SelectedItem = mesaArchivo
             ComboBox1.SelectedItem = partidaArchivo
 
