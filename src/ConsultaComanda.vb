@@ -102,43 +102,41 @@ Public Class ConsultaComanda
                 ' The first line of an entry file is skipped, and the three lines after the unit
                 ' price are read and discarded.
                 registro = sArchivo.ReadLine()
-                If True Then
-                    ' leo el registro de datos 
-                    registro = sArchivo.ReadLine()
-                    Try
-                        ' A value that won't parse shows a message and is stored as 0, so the
-                        ' remaining fields of that entry are still read.
-                        arrNumeroPartida(r) = Integer.Parse(registro)
-                    Catch ex As Exception
-                        MsgBox("numeroPartida invalida leida del archivo " & registro)
-                        arrNumeroPartida(r) = 0
-                    End Try
-                    registro = sArchivo.ReadLine()
-                    arrPlatillo(r) = registro
-                    registro = sArchivo.ReadLine()
+                ' leo el registro de datos 
+                registro = sArchivo.ReadLine()
+                Try
+                    ' A value that won't parse shows a message and is stored as 0, so the
+                    ' remaining fields of that entry are still read.
+                    arrNumeroPartida(r) = Integer.Parse(registro)
+                Catch ex As Exception
+                    MsgBox("numeroPartida invalida leida del archivo " & registro)
+                    arrNumeroPartida(r) = 0
+                End Try
+                registro = sArchivo.ReadLine()
+                arrPlatillo(r) = registro
+                registro = sArchivo.ReadLine()
 
-                    Try
-                        arrCantidad(r) = Integer.Parse(registro)
-                    Catch ex As Exception
-                        MsgBox("cantidad invalida leida del archivo " & registro)
-                        arrCantidad(r) = 0
-                    End Try
-                    registro = sArchivo.ReadLine()
-                    Try
-                        arrPrecioUnitario(r) = Single.Parse(registro)
-                    Catch ex As Exception
-                        MsgBox("Precio Unitario invalida leida del archivo" & registro)
-                        arrPrecioUnitario(r) = 0
-                    End Try
-                    ' Line total is unit price times quantity, for example 3 × 45.50 = 136.50; an
-                    ' unparsed quantity or price gives 0.
-                    arrPrecioPartida(r) = arrPrecioUnitario(r) * arrCantidad(r)
+                Try
+                    arrCantidad(r) = Integer.Parse(registro)
+                Catch ex As Exception
+                    MsgBox("cantidad invalida leida del archivo " & registro)
+                    arrCantidad(r) = 0
+                End Try
+                registro = sArchivo.ReadLine()
+                Try
+                    arrPrecioUnitario(r) = Single.Parse(registro)
+                Catch ex As Exception
+                    MsgBox("Precio Unitario invalida leida del archivo" & registro)
+                    arrPrecioUnitario(r) = 0
+                End Try
+                ' Line total is unit price times quantity, for example 3 × 45.50 = 136.50; an
+                ' unparsed quantity or price gives 0.
+                arrPrecioPartida(r) = arrPrecioUnitario(r) * arrCantidad(r)
 
-                    registro = sArchivo.ReadLine()
-                    registro = sArchivo.ReadLine()
-                    registro = sArchivo.ReadLine()
+                registro = sArchivo.ReadLine()
+                registro = sArchivo.ReadLine()
+                registro = sArchivo.ReadLine()
 
-                End If
                 sArchivo.Close()
             Catch ex As Exception
                 MsgBox("Archivo de entrada no encontrado " & nombreArchivo)
