@@ -281,7 +281,7 @@ Public Class PartidasComanda
 
     Private Sub button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles button4.Click
         Dim archivo As String
-        Dim sr As FileStream = Nothing
+        Dim flujo As FileStream = Nothing
         Dim mesaArchivo, partidaArchivo As String
 
         limpiarElPanel()
@@ -296,18 +296,18 @@ Public Class PartidasComanda
             ' CargaRegistro then rebuilds the name from them, so a file whose contents disagree
             ' with its name loads another record.
             archivo = OpenFileDialog1.FileName
-            sr = New FileStream(archivo, FileMode.Open, FileAccess.Read)
-            Dim sr2 As New StreamReader(sr)
-            mesaArchivo = sr2.ReadLine.Trim
-            partidaArchivo = sr2.ReadLine.Trim
+            flujo = New FileStream(archivo, FileMode.Open, FileAccess.Read)
+            Dim lector As New StreamReader(flujo)
+            mesaArchivo = lector.ReadLine.Trim
+            partidaArchivo = lector.ReadLine.Trim
 
             Llave = mesaArchivo.PadLeft(4, "0") & "_" & partidaArchivo.PadLeft(4, "0")
             ComboBox4.SelectedItem = mesaArchivo
             ComboBox1.SelectedItem = partidaArchivo
 
-            sr.Close()
+            flujo.Close()
         Catch
-            If sr IsNot Nothing Then sr.Close()
+            If flujo IsNot Nothing Then flujo.Close()
             MsgBox("No existe el registro")
             Return
         End Try
@@ -372,7 +372,7 @@ Public Class PartidasComanda
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         Dim archivo As String
-        Dim sr As FileStream = Nothing
+        Dim flujo As FileStream = Nothing
         Dim mesaArchivo, partidaArchivo As String
 
         ' Without a table the filter would match no table's pattern.
@@ -392,18 +392,18 @@ Public Class PartidasComanda
 
         Try
             archivo = OpenFileDialog1.FileName
-            sr = New FileStream(archivo, FileMode.Open, FileAccess.Read)
-            Dim sr2 As New StreamReader(sr)
-            mesaArchivo = sr2.ReadLine.Trim
-            partidaArchivo = sr2.ReadLine.Trim
+            flujo = New FileStream(archivo, FileMode.Open, FileAccess.Read)
+            Dim lector As New StreamReader(flujo)
+            mesaArchivo = lector.ReadLine.Trim
+            partidaArchivo = lector.ReadLine.Trim
 
             Llave = mesaArchivo.PadLeft(4, "0") & "_" & partidaArchivo.PadLeft(4, "0")
             ComboBox4.SelectedItem = mesaArchivo
             ComboBox1.SelectedItem = partidaArchivo
 
-            sr.Close()
+            flujo.Close()
         Catch
-            If sr IsNot Nothing Then sr.Close()
+            If flujo IsNot Nothing Then flujo.Close()
             MsgBox("No existe el registro")
             Return
         End Try
