@@ -326,31 +326,23 @@ Public Class presupuesto
     Private Sub ElaboraYMuestraReporteRequerimientos(ByVal arrPlatillo() As String, ByVal arrCantidad() As Integer, ByVal ruta As String)
         fecha = Date.Today.ToShortDateString()
         hora = Format(Now, "Long Time")
-        Dim precio As Single
         Dim NombreCompletoReporte As String = ruta + "ReporteRequerimentos.txt"
         Dim StreamWriter As New IO.StreamWriter(NombreCompletoReporte, False)
         StreamWriter.WriteLine("  ")
         StreamWriter.WriteLine("                  REQUERIMIENTOS ")
         StreamWriter.WriteLine(" " + fecha + " " + hora)
 
-        Dim TotalPresupuesto As Single
-        TotalPresupuesto = 0
-        Dim precioPartida As Single
         For indice As Integer = 1 To UBound(arrPlatillo)
             StreamWriter.WriteLine("  ")
             StreamWriter.WriteLine("        Platillo   Cant. Platillos")
             ' Pricing and then printing each dish reloads the keys and reads each ingredient file
             ' twice. A missing or bad file therefore shows its message twice.
-            precioPartida = CalculaPrecioPartida(arrPlatillo(indice), arrCantidad(indice))
+            CalculaPrecioPartida(arrPlatillo(indice), arrCantidad(indice))
             StreamWriter.WriteLine("  " + String.Format("{0:###}", indice).PadLeft(3) + " " _
                                     + arrPlatillo(indice).PadRight(15) + " " + String.Format("{0:###}", arrCantidad(indice)).PadLeft(3) _
                                    )
-            TotalPresupuesto = TotalPresupuesto + precioPartida
             ImprimeRequerimientosPartida(StreamWriter, arrPlatillo(indice), arrCantidad(indice))
         Next
-        precio = TotalPresupuesto * PorcientoIva()
-
-        Dim indicePartida As Integer = 0
         StreamWriter.Close()
         Shell("notepad.exe " & NombreCompletoReporte, AppWinStyle.NormalFocus, False)
 
